@@ -1,0 +1,12 @@
+Module Module1
+
+    ''' <summary>
+    ''' Bounds are inclusive: 256 rows of 2^22 + 1 bytes.
+    ''' </summary>
+    Public ROMS(255, 2 ^ 22) As Byte
+    Function Carattere(c As Byte) As String
+        ' Chr maps bytes 128–255 through the system ANSI code page.
+        If c <= 31 Then Return "." Else Return CType(Chr(c), String)
+    End Function
+
+End Module
