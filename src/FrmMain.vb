@@ -245,7 +245,7 @@ Public Class FrmMain
             If free <= 0 Then free = 0
 
             Tsl_rom.Text = "ROM " & kb(Cmb_OutRom.SelectedIndex)
-            Tsl_free.Text = kbSpace & " KB in uso - " & free & " KB " & My.Resources.liberi
+            Tsl_free.Text = Int(kbSpace / 1024) & " KB in uso - " & Int(free / 1024) & " KB " & My.Resources.liberi
             ' This is the percentage used. An 8192-byte ROM with 6144 bytes in use leaves 2048
             ' free, giving 100 - 25 = 75. Because free is clamped at zero, the bar stops at 100.
             TsPB.Value = 100 - ((100 / spaceFree) * free)
@@ -382,6 +382,7 @@ Public Class FrmMain
             Next
 
             ' reinserimento
+            Dim inizio As Long = 0
             For r = 0 To Dtgv_ROM.RowCount - 1
                 For rc = 0 To szROMbk(r)
                     ROMS(r, rc) = ROMSbk(r, rc)
@@ -389,6 +390,10 @@ Public Class FrmMain
                 szROM(r) = szROMbk(r)
                 nameROM(r) = nameROMbk(r)
                 Dtgv_ROM.Rows(r).Cells(0).Value = r
+                ' Starts close up too, so the grid shows where Crea ROM writes each entry.
+                Dtgv_ROM.Rows(r).Cells(4).Value = "$" & Hex(inizio)
+                inizio += szROM(r)
+                Dtgv_ROM.Rows(r).Cells(5).Value = "$" & Hex(inizio - 1)
             Next
 
             Dtgv_ROM.ClearSelection()
@@ -434,10 +439,11 @@ Public Class FrmMain
 
             ROMStart = CInt("&h" & Replace(Dtgv_ROM.SelectedRows(0).Cells(4).Value, "$", ""))
             ROMEnd = CInt("&h" & Replace(Dtgv_ROM.SelectedRows(0).Cells(5).Value, "$", ""))
-            ' The copy is appended as the last row, with the same length, right after the selected
-            ' entry's end. For example, $0000-$0FFF gives $1000-$1FFF.
-            Dtgv_ROM.Rows.Add(Dtgv_ROM.SelectedRows(0).Cells(0).Value + 1, Dtgv_ROM.SelectedRows(0).Cells(1).Value + 1, Dtgv_ROM.SelectedRows(0).Cells(2).Value, Dtgv_ROM.SelectedRows(0).Cells(3).Value,
-                              "$" & Hex(ROMEnd + 1), "$" & Hex(ROMEnd + 1 + (ROMEnd - ROMStart)))
+            Dim lastEnd As Long = CInt("&h" & Replace(Dtgv_ROM.Rows(Dtgv_ROM.RowCount - 1).Cells(5).Value, "$", ""))
+            ' The copy is appended as the last row, in the new last slot, with the same length,
+            ' right after the last entry's end. For example, $0000-$0FFF gives $1000-$1FFF.
+            Dtgv_ROM.Rows.Add(nROMS, nROMS, Dtgv_ROM.SelectedRows(0).Cells(2).Value, Dtgv_ROM.SelectedRows(0).Cells(3).Value,
+                              "$" & Hex(lastEnd + 1), "$" & Hex(lastEnd + 1 + (ROMEnd - ROMStart)))
 
             nROMS += 1
             ' The copy takes slot nROMS - 1, the new last slot.
@@ -585,7 +591,7 @@ Public Class FrmMain
             nameROM(scambioA) = tmpstr
 
             Dim tmpbyte As Byte
-            For i = 0 To szROM(scambioA)
+            For i = 0 To Math.Max(szROM(scambioA), szROM(scambioB))
                 tmpbyte = ROMS(scambioB, i)
                 ROMS(scambioB, i) = ROMS(scambioA, i)
                 ROMS(scambioA, i) = tmpbyte
@@ -648,7 +654,7 @@ Public Class FrmMain
             nameROM(scambioA) = tmpstr
 
             Dim tmpbyte As Byte
-            For i = 0 To szROM(scambioA)
+            For i = 0 To Math.Max(szROM(scambioA), szROM(scambioB))
                 tmpbyte = ROMS(scambioB, i)
                 ROMS(scambioB, i) = ROMS(scambioA, i)
                 ROMS(scambioA, i) = tmpbyte
