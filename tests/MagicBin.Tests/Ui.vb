@@ -1,8 +1,3 @@
-Imports System.Globalization
-Imports System.Reflection
-Imports System.Threading
-Imports MagicBin
-
 ''' <summary>
 ''' Drives FrmMain as a user does. Each test class gets a new instance per test, and Dispose closes every form it opened.
 ''' </summary>
@@ -20,6 +15,7 @@ Public MustInherit Class Ui
         SaveSetting(App, "options", "output", size)
         SaveSetting(App, "options", "fill", fill)
         SaveSetting(App, "options", "autopreview", preview)
+        Array.Clear(ROMS, 0, ROMS.Length) ' as a new process has it
         Return Show("it-IT")
     End Function
 
@@ -73,7 +69,7 @@ Public MustInherit Class Ui
     ''' <summary>Writes a file of size bytes, each one value, and returns its path.</summary>
     Protected Function Rom(name As String, size As Integer, value As Byte) As String
         Dim p = Path.Combine(Dir, name)
-        File.WriteAllBytes(p, Enumerable.Repeat(value, size).ToArray())
+        File.WriteAllBytes(p, Repeat(value, size))
         Return p
     End Function
 
@@ -93,9 +89,17 @@ Public MustInherit Class Ui
         Raise("Dtgv_ROM_CellClick", F.Dtgv_ROM, New DataGridViewCellEventArgs(1, row))
     End Sub
 
-    ''' <summary>The grid's rows, cells joined with "|".</summary>
-    Protected Function Rows() As String()
-        Return F.Dtgv_ROM.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
+    ''' <summary>A grid's rows, FrmMain's by default, each with its cells joined by "|".</summary>
+    Protected Function Rows(Optional grid As DataGridView = Nothing) As String()
+        Return If(grid, F.Dtgv_ROM).Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
+    End Function
+
+    Protected Function Preview() As FrmPreview
+        Return Global.MagicBin.My.MyProject.Forms.FrmPreview
+    End Function
+
+    Protected Shared Function Repeat(value As Byte, count As Integer) As Byte()
+        Return Enumerable.Repeat(value, count).ToArray()
     End Function
 
     Protected Function Bytes(slot As Integer, count As Integer) As Byte()
