@@ -1024,7 +1024,8 @@ Public Class FrmMain
     Private Sub ControllaAggiornamentiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ControllaAggiornamentiToolStripMenuItem.Click
         ' controlla aggiornamenti
         Try
-            Dim Request As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create("https://updates.example/download/magicbin/version.txt"), System.Net.HttpWebRequest)
+            Dim Server As String = GetSetting(Application.ProductName, "options", "updates", "https://updates.example")
+            Dim Request As System.Net.HttpWebRequest = DirectCast(System.Net.WebRequest.Create(Server & "/download/magicbin/version.txt"), System.Net.HttpWebRequest)
             Dim Response As System.Net.HttpWebResponse = DirectCast(Request.GetResponse(), System.Net.HttpWebResponse)
             Dim SR As New System.IO.StreamReader(Response.GetResponseStream())
             Dim wSTR As String = SR.ReadToEnd
@@ -1037,7 +1038,7 @@ Public Class FrmMain
                 MsgBox(My.Resources.msg_noupdate, MsgBoxStyle.Information)
             Else
                 If MsgBox(Replace(My.Resources.que_updatefound, "%", wSTR), MsgBoxStyle.Information + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
-                System.Diagnostics.Process.Start("https://updates.example/magicbin")
+                System.Diagnostics.Process.Start(Server & "/magicbin")
             End If
 
         Catch ex As Exception
