@@ -46,9 +46,9 @@ Public MustInherit Class Ui
                                        Shown.Add(If(msg Is Nothing, w.Name, msg.GetValue(w)))
                                    End If
                                    If todo.Count = 0 Then w.Close() : Exit For
-                                   If typed IsNot Nothing Then typed.Text = todo.Peek()
-                                   Dim names = If(typed Is Nothing, {todo.Dequeue()}, {"Open", "Save"})
-                                   If typed IsNot Nothing Then todo.Dequeue()
+                                   Dim reply = todo.Dequeue()
+                                   If typed IsNot Nothing Then typed.Text = reply
+                                   Dim names = If(typed Is Nothing, {reply}, {"Open", "Save"})
                                    Controls(w).OfType(Of Button).First(Function(b) names.Contains(b.Text.Replace("&", ""))).PerformClick()
                                    Exit For
                                Next
