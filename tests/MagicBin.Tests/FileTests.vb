@@ -44,12 +44,13 @@ Public Class FileTests
         Dim project = Path.Combine(Dir, "p.mbin")
         Answer(Sub() F.SalvaProgettoToolStripMenuItem.PerformClick(), project, "OK")
         Assert.Equal({msg_projectsaved}, Shown)
-        Dim saved = Rows().Select(Function(r) r.Remove(r.IndexOf("/"), r.IndexOf("|", r.IndexOf("/")) - r.IndexOf("/")))
+        Dim withoutPath = Function(r As String) String.Join("|", r.Split("|"c).Where(Function(c, i) i <> 2))
+        Dim saved = Rows().Select(withoutPath).ToArray()
         F.Tsbt_New.PerformClick()
         F.Cmb_OutRom.SelectedIndex = 4
         Answer(Sub() F.CaricaProgettoToolStripMenuItem.PerformClick(), project)
         Assert.Equal(2, F.Cmb_OutRom.SelectedIndex)
-        Assert.Equal(saved, Rows().Select(Function(r) r.Remove(r.IndexOf("/"), r.IndexOf("|", r.IndexOf("/")) - r.IndexOf("/"))))
+        Assert.Equal(saved, Rows().Select(withoutPath))
         Assert.Equal(Repeat(1, 1024).Concat(Repeat(2, 2048)), Bytes(0, 1024).Concat(Bytes(1, 2048)))
     End Sub
 
