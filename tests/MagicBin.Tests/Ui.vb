@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Drives FrmMain as a user does. Each test class gets a new instance per test, and Dispose closes every form it opened.
 ''' </summary>
+<Collection("Ui")>
 Public MustInherit Class Ui
     Implements IDisposable
 
@@ -112,5 +113,23 @@ Public MustInherit Class Ui
             w.Dispose()
         Next
         Directory.Delete(Dir, True)
+    End Sub
+End Class
+
+''' <summary>
+''' All test classes share one collection, whose fixture is disposed after the last test. Mono's registry writes
+''' each SaveSetting back by a timer due 3 s later, and when xunit unloads the tests' AppDomain while the timer
+''' thread is busy, the runner deadlocks in Environment.Exit. The fixture waits until those timers have run.
+''' </summary>
+<CollectionDefinition("Ui")>
+Public Class UiCollection
+    Implements ICollectionFixture(Of SettingsWritten)
+End Class
+
+Public Class SettingsWritten
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Thread.Sleep(4000)
     End Sub
 End Class
