@@ -150,9 +150,10 @@ Public Class FrmMain
 
             End If
 
-            ' Only the file name is kept, upper-cased and without extension, so "C:\roms\game.bin"
-            ' becomes "GAME". Column 2 of the grid keeps the full path.
-            nameROM(nROMS) = UCase(Microsoft.VisualBasic.Right(fName, Len(fName) - InStrRev(fName, "\")))
+            ' Only the file name, after the platform's last separator, is kept, upper-cased and without
+            ' extension, so "C:\roms\game.bin" on Windows and "/roms/game.bin" under Mono become "GAME".
+            ' Column 2 of the grid keeps the full path.
+            nameROM(nROMS) = UCase(Microsoft.VisualBasic.Right(fName, Len(fName) - InStrRev(fName, IO.Path.DirectorySeparatorChar)))
             If InStrRev(nameROM(nROMS), ".") > 0 Then nameROM(nROMS) = Strings.Left(nameROM(nROMS), InStrRev(nameROM(nROMS), ".") - 1)
 
             ' preview

@@ -14,6 +14,7 @@ Public Class RomTests
         Assert.Equal("6 KB in uso - 2 KB liberi", F.Tsl_free.Text)
         Assert.Equal("75%", F.Tsl_stato.Text)
         Assert.Equal(Repeat(&H42, 2048), Bytes(1, 2048))
+        Assert.Equal(romcontent & " (B)", Preview().Text)
         Dim hex = Rows(Preview().Dtgv_ROM)
         Assert.Equal(128, hex.Length)
         Assert.Equal("7F0|" & String.Join("|", Enumerable.Repeat("42", 16)) & "|BBBBBBBBBBBBBBBB", hex(127))
