@@ -134,18 +134,19 @@ Public Class FrmMain
             Dim spaceFree As Long
             Dim rom_free As Long
 
-            ' A file is refused when its last index passes 4096000, before anything is stored.
-            If UBound(content) > 4096000 Then MsgBox(My.Resources.err_filetoolarge, MsgBoxStyle.Exclamation, My.Resources.err_unabletoopenfile) : Exit Sub
+            ' A file is refused when it is longer than 4194304 bytes (4MB, the largest size), before
+            ' anything is stored.
+            If UBound(content) > 4194303 Then MsgBox(My.Resources.err_filetoolarge, MsgBoxStyle.Exclamation, My.Resources.err_unabletoopenfile) : Exit Sub
 
             ' controlla se c'è abbastanza spazio
             spaceFree = 1024 * (2 ^ (Cmb_OutRom.SelectedIndex + 2))
-            For i = 0 To 100
+            For i = 0 To 255
                 spaceFree -= szROM(i)
             Next
 
-            ' UBound is the length minus one. Answering Yes adds the file anyway, and the overflow
-            ' then shows red in the bar and above 100% in the status.
-            If spaceFree < UBound(content) Then
+            ' UBound is the length minus one, so one is added. Answering Yes adds the file anyway,
+            ' and the overflow then shows red in the bar and above 100% in the status.
+            If spaceFree < UBound(content) + 1 Then
                 If MsgBox(My.Resources.err_nomorespace & vbCrLf & My.Resources.que_continueaddrom, MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, My.Resources.attenzione) = MsgBoxResult.No Then Exit Sub
 
             End If
@@ -239,7 +240,7 @@ Public Class FrmMain
             Dim kbSpace As Long = 0
             Dim free As Long
 
-            For i = 0 To 100
+            For i = 0 To 255
                 kbSpace += szROM(i)
             Next
             free = spaceFree - kbSpace
@@ -355,12 +356,13 @@ Public Class FrmMain
             szROM(Dtgv_ROM.SelectedRows(0).Cells(1).Value) = 0
             Dtgv_ROM.Rows.Remove(Dtgv_ROM.SelectedRows(0))
             nROMS -= 1
+            Dirty = True
 
-            ' The backup holds 101 entries of 4194305 bytes each, about 424 MB, and is allocated
-            ' again on every delete.
-            Dim ROMSbk(100, 4194304) As Byte
-            Dim szROMbk(100) As Integer
-            Dim nameROMbk(100) As String
+            ' The backup holds one more entry than the rows left, of 4194305 bytes each, and is
+            ' allocated again on every delete.
+            Dim ROMSbk(Dtgv_ROM.RowCount, 4194304) As Byte
+            Dim szROMbk(Dtgv_ROM.RowCount) As Integer
+            Dim nameROMbk(Dtgv_ROM.RowCount) As String
 
 
             ' backup
@@ -377,7 +379,7 @@ Public Class FrmMain
             Next
 
             ' pulizia
-            For i = 0 To 100
+            For i = 0 To 255
                 szROM(i) = 0
                 nameROM(i) = ""
             Next
@@ -429,7 +431,7 @@ Public Class FrmMain
 
             ' controlla se c'è abbastanza spazio
             spaceFree = 1024 * (2 ^ (Cmb_OutRom.SelectedIndex + 2))
-            For i = 0 To 100
+            For i = 0 To 255
                 spaceFree -= szROM(i)
             Next
             ' Free space is compared with the selected entry's size. Answering Yes duplicates it
@@ -541,6 +543,7 @@ Public Class FrmMain
                         heightTot += Height
 
                     Next
+                    fn.Dispose()
                 End If
             End If
 
@@ -848,8 +851,12 @@ Public Class FrmMain
 
             Dim spaceFree As Long = 1024 * (2 ^ (Cmb_OutRom.SelectedIndex + 2))
             Dim romSize As Long = spaceFree
-            ' The file is sized to the chosen capacity like a ROM image, so header and data
-            ' together must fit in it. Two entries take 10 + 82 = 92 bytes of header.
+            ' The file is sized to the chosen capacity like a ROM image, and grows past it when
+            ' header and data need more. Two entries take 10 + 82 = 92 bytes of header.
+            For i = 0 To nROMS - 1
+                pSize += szROM(i)
+            Next
+            romSize = Math.Max(romSize, 10 + 41 * nROMS + pSize)
             Dim content(romSize - 1) As Byte
             Dim count As Long = 0
             ' Project layout is "MagicBIN" in 8 bytes, one byte for the size index, one byte for
@@ -1030,6 +1037,7 @@ Public Class FrmMain
             Dim Response As System.Net.HttpWebResponse = DirectCast(Request.GetResponse(), System.Net.HttpWebResponse)
             Dim SR As New System.IO.StreamReader(Response.GetResponseStream())
             Dim wSTR As String = SR.ReadToEnd
+            Response.Close()
 
             Dim vsn As String = Application.ProductVersion
 

@@ -40,7 +40,7 @@ Public Class FileTests
     <Fact>
     Sub SavedProjectLoadsBackWithItsEntriesAndSize()
         Start(2)
-        Add(Rom("a.bin", 1024, 1), Rom("b.bin", 2048, 2))
+        Add(Rom("a.bin", 1024, 1), Rom("b.bin", 15360, 2))
         Dim project = Path.Combine(Dir, "p.mbin")
         Answer(Sub() F.SalvaProgettoToolStripMenuItem.PerformClick(), project, "OK")
         Assert.Equal({msg_projectsaved}, Shown)
@@ -51,7 +51,7 @@ Public Class FileTests
         Answer(Sub() F.CaricaProgettoToolStripMenuItem.PerformClick(), project)
         Assert.Equal(2, F.Cmb_OutRom.SelectedIndex)
         Assert.Equal(saved, Rows().Select(withoutPath))
-        Assert.Equal(Repeat(1, 1024).Concat(Repeat(2, 2048)), Bytes(0, 1024).Concat(Bytes(1, 2048)))
+        Assert.Equal(Repeat(1, 1024).Concat(Repeat(2, 15360)), Bytes(0, 1024).Concat(Bytes(1, 15360)))
     End Sub
 
     <Fact>

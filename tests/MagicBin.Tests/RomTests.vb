@@ -25,7 +25,7 @@ Public Class RomTests
         Start(0)
         Answer(Sub() F.Tsbt_Add.PerformClick(), Rom("a.txt", 16, 1), "OK")
         Assert.Equal({err_filenotsupported}, Shown)
-        Answer(Sub() F.Tsbt_Add.PerformClick(), Rom("big.bin", 4096002, 1), "OK")
+        Answer(Sub() F.Tsbt_Add.PerformClick(), Rom("big.bin", 4194305, 1), "OK")
         Assert.Equal({err_filetoolarge}, Shown)
         Add(Rom("full.bin", 4096, 1))
         Answer(Sub() F.Tsbt_Add.PerformClick(), Rom("more.bin", 2048, 2), "No")
