@@ -122,7 +122,7 @@ Public Class FrmMain
         ' Accepted names end in "bin" or ".gb", in any case. The dot is not checked for "bin".
         If LCase(Strings.Right(fName, 3)) <> "bin" And LCase(Strings.Right(fName, 3)) <> ".gb" Then MsgBox(My.Resources.err_filenotsupported) : Exit Sub
 
-        Dim strNome As String
+        Dim strInizio As String
         Dim count As Integer = 0
         Dim rigaPreview As Integer = 0
 
@@ -132,7 +132,6 @@ Public Class FrmMain
             Dim content() As Byte = My.Computer.FileSystem.ReadAllBytes(fName)
             Dim i As Integer
             Dim spaceFree As Long
-            Dim rom_free As Long
 
             ' A file is refused when it is longer than 4194304 bytes (4MB, the largest size), before
             ' anything is stored.
@@ -192,17 +191,17 @@ Public Class FrmMain
 
             ' The new entry starts one past the end of the previous row, read back from column 5.
             ' An end of "$1FFF" gives a start of 8192 ($2000), and a 4096-byte file then ends at
-            ' $2FFF. strNome is a String holding that number and is converted by Hex. This relies
+            ' $2FFF. strInizio is a String holding that number and is converted by Hex. This relies
             ' on row nROMS - 1 being the last entry.
             If nROMS > 0 Then
-                strNome = Replace(Dtgv_ROM.Rows(nROMS - 1).Cells(5).Value, "$", "")
-                strNome = CInt("&H" & strNome) + 1
+                strInizio = Replace(Dtgv_ROM.Rows(nROMS - 1).Cells(5).Value, "$", "")
+                strInizio = CInt("&H" & strInizio) + 1
             Else
-                strNome = "0"
+                strInizio = "0"
             End If
             ' Columns are: 0 array slot, 1 position shown, 2 full path, 3 size in whole KB rounded
             ' down, 4 start and 5 inclusive end, each written as "$" plus hex.
-            Dtgv_ROM.Rows.Add(nROMS, nROMS, fName, Int((UBound(content) + 1) / 1024) & "kb", "$" & Hex(strNome), "$" & Hex((strNome) + UBound(content)))
+            Dtgv_ROM.Rows.Add(nROMS, nROMS, fName, Int((UBound(content) + 1) / 1024) & "kb", "$" & Hex(strInizio), "$" & Hex((strInizio) + UBound(content)))
             szROM(nROMS) = UBound(content) + 1
             nROMS += 1
 
