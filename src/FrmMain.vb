@@ -235,24 +235,24 @@ Public Class FrmMain
 
             ' Capacity in bytes is 1024 * 2^(index + 2). Index 0 gives 4096 (4KB) and index 10
             ' gives 4194304 (4MB). Every size check uses the same formula.
-            Dim spaceFree As Double = 1024 * (2 ^ (Cmb_OutRom.SelectedIndex + 2))
-            Dim kbSpace As Long = 0
+            Dim romSize As Double = 1024 * (2 ^ (Cmb_OutRom.SelectedIndex + 2))
+            Dim spaceUsed As Long = 0
             Dim free As Long
 
             For i = 0 To 255
-                kbSpace += szROM(i)
+                spaceUsed += szROM(i)
             Next
-            free = spaceFree - kbSpace
+            free = romSize - spaceUsed
             If free <= 0 Then free = 0
 
             Tsl_rom.Text = "ROM " & kb(Cmb_OutRom.SelectedIndex)
-            Tsl_free.Text = Int(kbSpace / 1024) & " KB in uso - " & Int(free / 1024) & " KB " & My.Resources.liberi
+            Tsl_free.Text = Int(spaceUsed / 1024) & " KB in uso - " & Int(free / 1024) & " KB " & My.Resources.liberi
             ' This is the percentage used. An 8192-byte ROM with 6144 bytes in use leaves 2048
             ' free, giving 100 - 25 = 75. Because free is clamped at zero, the bar stops at 100.
-            TsPB.Value = 100 - ((100 / spaceFree) * free)
+            TsPB.Value = 100 - ((100 / romSize) * free)
             ' This value is not clamped, so overflow shows above 100. For example, 10240 bytes in
             ' 8192 gives 125.
-            Tsl_stato.Text = Math.Round(100 - ((100 / spaceFree) * (spaceFree - kbSpace)), 2)
+            Tsl_stato.Text = Math.Round(100 - ((100 / romSize) * (romSize - spaceUsed)), 2)
 
             ' The text is compared while it still holds a number, so "%" must be appended only
             ' after this test.
@@ -493,8 +493,8 @@ Public Class FrmMain
             If Cmb_OutRom.SelectedIndex >= 0 Then
                 If nROMS <> 0 Then
                     Dim col As Color
-                    Dim spaceFree As Long = 1024 * (2 ^ (Cmb_OutRom.SelectedIndex + 2))
-                    Dim totalFree As Long = spaceFree
+                    Dim romSize As Long = 1024 * (2 ^ (Cmb_OutRom.SelectedIndex + 2))
+                    Dim totalFree As Long = romSize
                     Dim Height As Integer
                     Dim heightTot As Integer
                     Dim fn As New Font("Arial", 10, FontStyle.Regular, GraphicsUnit.Pixel)
@@ -508,7 +508,7 @@ Public Class FrmMain
                         ' Height is the entry's share of the capacity times the usable height.
                         ' With 400 usable pixels, a 4096-byte entry in an 8192-byte ROM is 200
                         ' pixels.
-                        Height = (szROM(i) / spaceFree) * (PicROM.Height - 6)
+                        Height = (szROM(i) / romSize) * (PicROM.Height - 6)
 
                         If SelectedROM > 0 And (SelectedROM - 1) = i Then
                             col = Color.LightGreen
@@ -712,8 +712,7 @@ Public Class FrmMain
 
             If SFD.ShowDialog() = DialogResult.OK Then
 
-                Dim spaceFree As Long = 1024 * (2 ^ (Cmb_OutRom.SelectedIndex + 2))
-                Dim romSize As Long = spaceFree
+                Dim romSize As Long = 1024 * (2 ^ (Cmb_OutRom.SelectedIndex + 2))
                 Dim content(romSize - 1) As Byte
                 Dim count As Long = 0
                 ' Entries are written back to back in slot order, which matches grid order because
@@ -848,8 +847,7 @@ Public Class FrmMain
 
         If SFD.ShowDialog() = DialogResult.OK Then
 
-            Dim spaceFree As Long = 1024 * (2 ^ (Cmb_OutRom.SelectedIndex + 2))
-            Dim romSize As Long = spaceFree
+            Dim romSize As Long = 1024 * (2 ^ (Cmb_OutRom.SelectedIndex + 2))
             ' The file is sized to the chosen capacity like a ROM image, and grows past it when
             ' header and data need more. Two entries take 10 + 82 = 92 bytes of header.
             For i = 0 To nROMS - 1
